@@ -4,13 +4,13 @@ Module ModGlobal
 
     Public Sub ValidaServicio()
         Try
-            ws.Url = "http://172.20.2.7/wsSD/wsSD.asmx"
+            ws.Url = My.Settings.SIO8SD_wsSD_wsSD
             ws.EstaActivo()
         Catch ex As Exception
             ' If the first host does not answer, the second is tried; if both fail, one exception
             ' is raised.
             Try
-                ws.Url = "http://172.20.2.44/wsSD/wsSD.asmx"
+                ws.Url = My.Settings.SIO8SD_wsSD_wsSD_Alterno
                 ws.EstaActivo()
             Catch ex2 As Exception
                 Throw New Exception("No se pudo conectar con el servicio web Facturacion")
