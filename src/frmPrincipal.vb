@@ -12,7 +12,7 @@ Public Class frmPrincipal
     Dim WithEvents Proceso As ctrProcesaVales
 
     Private Sub frmPrincipal_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Using sr As New IO.StreamReader(IO.Path.Combine(Application.StartupPath, "Configuracion.xml"))
+        Using sr As New IO.StreamReader(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Configuracion.xml"))
             Config = CType(New XmlSerializer(GetType(Configuracion)).Deserialize(sr), Configuracion)
         End Using
         Try
