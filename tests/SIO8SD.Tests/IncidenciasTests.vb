@@ -53,23 +53,30 @@ Public Class IncidenciasTests
     End Function
 
     ''' <summary>
-    ''' The message the SMTP stand-in printed for the key, headers and decoded body; Nothing if none.
+    ''' The message the SMTP stand-in printed for the key, headers and decoded body; Nothing if none
+    ''' (with esperar, none within ten seconds).
     ''' </summary>
     Private Function Correo(clave As String, esperar As Boolean) As String
-        Dim asunto = "Subject: Incidencia de Vales No. " & clave
-        If esperar Then Espera(Function() Servicios.Lineas(S.SalidaSmtp, "END MESSAGE").Count > 0 AndAlso
-                                          Servicios.Lineas(S.SalidaSmtp, asunto).Count > 0, 10)
+        Dim mensaje As String = Nothing
+        If esperar Then Espera(Function() Impreso(clave, mensaje), 10) Else Impreso(clave, mensaje)
+        Return mensaje
+    End Function
+
+    ''' <summary>
+    ''' True once the message for the key has been printed whole, up to its END MESSAGE line.
+    ''' </summary>
+    Private Function Impreso(clave As String, ByRef mensaje As String) As Boolean
         SyncLock S.SalidaSmtp
-            Dim inicio = S.SalidaSmtp.IndexOf(asunto)
-            If inicio < 0 Then Return Nothing
-            Do Until S.SalidaSmtp(inicio).StartsWith("---------- MESSAGE FOLLOWS")
-                inicio -= 1
-            Loop
+            Dim inicio = S.SalidaSmtp.IndexOf("Subject: Incidencia de Vales No. " & clave)
+            If inicio < 0 Then Return False
             Dim fin = S.SalidaSmtp.FindIndex(inicio, Function(l) l.StartsWith("------------ END MESSAGE"))
+            If fin < 0 Then Return False
+            inicio = S.SalidaSmtp.FindLastIndex(inicio, Function(l) l.StartsWith("---------- MESSAGE FOLLOWS"))
             Dim lineas = S.SalidaSmtp.GetRange(inicio, fin - inicio)
             Dim cuerpo = lineas.IndexOf("")
             Dim texto = Text.Encoding.UTF8.GetString(Convert.FromBase64String(String.Concat(lineas.Skip(cuerpo + 1))))
-            Return String.Join(vbLf, lineas.Take(cuerpo)) & vbLf & texto
+            mensaje = String.Join(vbLf, lineas.Take(cuerpo)) & vbLf & texto
+            Return True
         End SyncLock
     End Function
 
