@@ -37,6 +37,8 @@ Public Class ctrProcesaVales
         btnsi.Visible = False
         btnno.Visible = False
         pb1.Visible = True
+        ' The header is inserted before the worker starts, so it exists before any detail row.
+        ws.InsertaBitacoraEnc(BitacoraEnc)
         ' Any other first letter starts no worker, so the buttons stay hidden and Termino is never
         ' raised.
         Select Case ClaveSD.Substring(0, 1)
@@ -47,10 +49,6 @@ Public Class ctrProcesaVales
             Case "C"
                 CapturaVales()
         End Select
-
-        ' The header is inserted right after the worker starts, so detail rows can be written
-        ' before it exists.
-        ws.InsertaBitacoraEnc(BitacoraEnc)
 
     End Sub
 
@@ -269,11 +267,14 @@ Public Class ctrProcesaVales
         Email.Body = "Incidencia de Vales No. " & ClaveSD & vbCrLf & "Descripcion: " & Descripcion
         Email.BodyEncoding = System.Text.Encoding.UTF8
         Email.Priority = MailPriority.Normal
-        Email.IsBodyHtml = True
+        Email.IsBodyHtml = False
         ' An exception here reaches the button handler before Termino is raised.
-        c.Send(Email)
-        Email.Dispose()
-        c.Dispose()
+        Try
+            c.Send(Email)
+        Finally
+            Email.Dispose()
+            c.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
