@@ -161,9 +161,6 @@ Public Class ServicioSD
         End SyncLock
     End Function
 
-    ''' <summary>
-    ''' A detail is kept even before its header arrives: ctrProcesaVales sends the header last.
-    ''' </summary>
     Public Function InsertaBitacoraDet(BitacoraDet As clsDetBitacora) As clsResultado Implements IwsSD.InsertaBitacoraDet
         SyncLock Me
             Detalles.Add(BitacoraDet)
