@@ -812,4 +812,55 @@ Namespace wsSD
             End Get
         End Property
     End Class
+    
+    ''' <summary>
+    ''' Handler signatures for the asynchronous completion events of the wsSD proxy calls. Each one
+    ''' receives an args object that holds that call's result. This control calls the service
+    ''' synchronously, so these handlers matter only to callers that use the asynchronous methods.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub EstacionesCompletedEventHandler(ByVal sender As Object, ByVal e As EstacionesCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub EstaActivoCompletedEventHandler(ByVal sender As Object, ByVal e As EstaActivoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ActualizaBitacoraEncCompletedEventHandler(ByVal sender As Object, ByVal e As ActualizaBitacoraEncCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub IgualaValesCompletedEventHandler(ByVal sender As Object, ByVal e As IgualaValesCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub CancelaFacturaCompletedEventHandler(ByVal sender As Object, ByVal e As CancelaFacturaCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ActualizaValesCompletedEventHandler(ByVal sender As Object, ByVal e As ActualizaValesCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub InsertaBitacoraDetCompletedEventHandler(ByVal sender As Object, ByVal e As InsertaBitacoraDetCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub InsertaBitacoraEncCompletedEventHandler(ByVal sender As Object, ByVal e As InsertaBitacoraEncCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub InsertaEstacionValesCompletedEventHandler(ByVal sender As Object, ByVal e As InsertaEstacionValesCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ObtieneCantidadesCompletedEventHandler(ByVal sender As Object, ByVal e As ObtieneCantidadesCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ObtieneCantidadesEstatusCompletedEventHandler(ByVal sender As Object, ByVal e As ObtieneCantidadesEstatusCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ObtieneFacturasSinValesCompletedEventHandler(ByVal sender As Object, ByVal e As ObtieneFacturasSinValesCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.33440")>  _
+    Public Delegate Sub ObtieneValesFaltantesCompletedEventHandler(ByVal sender As Object, ByVal e As ObtieneValesFaltantesCompletedEventArgs)
 End Namespace
